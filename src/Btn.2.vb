@@ -218,7 +218,6 @@ Partial Public Class Btn
         Me.DGDetalles.SelectionForeColor = System.Drawing.Color.WhiteSmoke
         Me.DGDetalles.Size = New System.Drawing.Size(336, 248)
         Me.DGDetalles.TabIndex = 16
-        Me.DGDetalles.TableStyles.AddRange(New System.Windows.Forms.DataGridTableStyle() {Me.DataGridTableStyle1, Me.DataGridTableStyle2, Me.DataGridTableStyle3})
         '
         'DataGridTableStyle1
         '
@@ -323,6 +322,7 @@ Partial Public Class Btn
         Me.DataGridTableStyle3.HeaderForeColor = System.Drawing.SystemColors.ControlText
         Me.DataGridTableStyle3.MappingName = "Tbl_RelacionTransferencia"
         Me.DataGridTableStyle3.ReadOnly = True
+        Me.DGDetalles.TableStyles.AddRange(New System.Windows.Forms.DataGridTableStyle() {Me.DataGridTableStyle1, Me.DataGridTableStyle2, Me.DataGridTableStyle3})
         '
         'DataGridTextBoxColumn11
         '
@@ -446,7 +446,6 @@ Partial Public Class Btn
         '
         Me.mnuRechazadas.Index = 4
         Me.mnuRechazadas.Text = "Cédulas Rechazadas"
-        Me.mnuRechazadas.Visible = False
         '
         'MenuItem12
         '

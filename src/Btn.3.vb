@@ -346,7 +346,7 @@ Partial Public Class Btn
     ''' The two menu checks are independent. If both are checked, the pending and the rejected
     ''' routines both run.
     ''' </summary>
-    Private Sub BtnEnviar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnEnviar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEnviar.Click
 
 
         If mnuPorEnviar.Checked Then

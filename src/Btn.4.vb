@@ -304,7 +304,7 @@ Partial Public Class Btn
     End Function
 
     'Dependiendo de la cedula seleccionada actualiza su estado
-    Private Sub BtnActualizar_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BtnActualizar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnActualizar.Click
         'Dependiendo de que cedula se quiera recuperar el estado
         If RbCedulaAltas.Checked Then
             ActualizarEstadoAlta()
@@ -316,13 +316,13 @@ Partial Public Class Btn
         Inicializar()
     End Sub
 
-    Private Sub RbCedulaAltas_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbCedulaAltas.CheckedChanged
+    Private Sub RbCedulaAltas_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbCedulaAltas.CheckedChanged, RbCedulaBajas.CheckedChanged, RbCedulaTransferencia.CheckedChanged
 
     End Sub
 
 
 
-    Private Sub RbCedulaAltas_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RbCedulaAltas.Click
+    Private Sub RbCedulaAltas_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RbCedulaAltas.Click, RbCedulaBajas.Click, RbCedulaTransferencia.Click
         Cursor.Current = Cursors.WaitCursor
         Inicializar()
         Cursor.Current = Cursors.Default
@@ -501,7 +501,7 @@ Partial Public Class Btn
     End Function
 
     'Esta funcion muestra el recibo
-    Private Sub BtnAcuse_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BtnAcuse_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAcuse.Click
         Dim FmVisor As New FormVisor
 
         If RbCedulaAltas.Checked Then

@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Partial Public Class Btn
     Inherits System.Windows.Forms.Form
 
-    Private Sub Btn_RecupVehiculos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_RecupVehiculos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RecupVehiculos.Click
         'Localizamos que dependencia sera la que se actualiza
         Dim cnnConsulta As New System.Data.OleDb.OleDbCommand
         Me.Cursor = Cursors.WaitCursor
@@ -92,7 +92,7 @@ Partial Public Class Btn
         Return Nothing
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCertificado.Click
         'Para poder ver el certificado
         Dim sSQL As String
 
@@ -112,7 +112,7 @@ Partial Public Class Btn
         Process.Start(PathArchivoSalida & ".p7s")
     End Sub
 
-    Private Sub BtnReciboCriptografico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnReciboCriptografico_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnReciboCriptografico.Click
         Dim frmV As New FormVisor
         frmV.Archivo = "ReciboElectronico"
         frmV.SelectionFormula = Me.CrearSelectionFormulaRecibo
@@ -147,7 +147,7 @@ Partial Public Class Btn
     End Sub
 
 
-    Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
         Dim FormResguardos As New FrmResguardos
         FormResguardos.Show()
     End Sub
@@ -173,7 +173,7 @@ Partial Public Class Btn
         End
     End Sub
 
-    Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         Dim FrmAct As New FrmActualizacion
         FrmAct.ShowDialog()
     End Sub

@@ -13,6 +13,9 @@ Partial Public Class Btn
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        ' Btn.resx no trae las imágenes de las listas; los botones toman imágenes en blanco.
+        ImageList1.Images.Add(New Bitmap(16, 16))
+        ImgButtons.Images.AddRange(New Image() {New Bitmap(16, 16), New Bitmap(16, 16), New Bitmap(16, 16)})
     End Sub
 
     'Form overrides dispose to clean up the component list.
@@ -135,5 +138,147 @@ Partial Public Class Btn
         ' Blocks until this form closes, and closing it ends the message loop and the program.
         Application.Run(New Btn)
     End Sub
+
+#Region " Conexión y Llenado de la Lista "
+
+    ''' <summary>
+    ''' Abre una conexión nueva sobre la base de datos de Path con la cadena CadenaDeConexion.
+    ''' </summary>
+    Public Function AbrirConexion() As OleDbConnection
+        Dim Conexion As New OleDbConnection(CadenaDeConexion)
+        Conexion.Open()
+        Return Conexion
+    End Function
+
+    Private Sub Btn_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AnioActual = Year(Now)
+        ' La última base de datos abierta queda guardada en la configuración del programa.
+        Path = GetSetting(Application.ProductName, "Configuración", "Path", "")
+        CargarBaseDeDatos()
+    End Sub
+
+    ''' <summary>
+    ''' Arma la cadena de conexión de Path y Pwd, lista los ejercicios que tienen cédulas, elige el
+    ''' actual si está entre ellos y llena la lista.
+    ''' </summary>
+    Private Sub CargarBaseDeDatos()
+        CadenaDeConexion = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path & ";Jet OLEDB:Database Password=" & Pwd
+        OledbConnection.ConnectionString = CadenaDeConexion
+        CmbYearEjercicio.Items.Clear()
+        If Path <> "" Then
+            Dim Ejercicios As New DataTable
+            Dim AdapEjercicios As New OleDbDataAdapter("SELECT YearGenerado FROM Tbl_CedulaAlta UNION SELECT YearGenerado FROM Tbl_CedulaBaja UNION SELECT YearGenerado FROM Tbl_CedulaTransferencia ORDER BY 1", OledbConnection)
+            AdapEjercicios.Fill(Ejercicios)
+            For Each Fila As DataRow In Ejercicios.Rows
+                CmbYearEjercicio.Items.Add(CStr(Fila(0)))
+            Next
+            CmbYearEjercicio.SelectedIndex = CmbYearEjercicio.Items.IndexOf(CStr(AnioActual))
+        End If
+        Inicializar()
+    End Sub
+
+    ''' <summary>
+    ''' Llena LvCedulas con las cédulas del tipo y del ejercicio elegidos, en la vista del menú Ver,
+    ''' y DGDetalles con los vehículos de esas cédulas.
+    ''' </summary>
+    Public Sub Inicializar()
+        Dim Tabla, TablaDetalle, Relacion, Status, StrCondicion, StrSQL, StrDetalle As String
+        LvCedulas.Items.Clear()
+        If Path = "" Then Exit Sub
+        If RbCedulaBajas.Checked Then
+            Tabla = "Tbl_CedulaBaja"
+            TablaDetalle = "Tbl_RelacionBaja"
+        ElseIf RbCedulaTransferencia.Checked Then
+            Tabla = "Tbl_CedulaTransferencia"
+            TablaDetalle = "Tbl_RelacionTransferencia"
+        Else
+            Tabla = "Tbl_CedulaAlta"
+            TablaDetalle = "Tbl_Vehiculos"
+        End If
+        ' Todas no filtra por Status.
+        Status = ""
+        If mnuPorEnviar.Checked Then Status = "S"
+        If mnuEnviadas.Checked Then Status = "E"
+        If mnuProcesadas.Checked Then Status = "P"
+        If mnuRechazadas.Checked Then Status = "R"
+        StrCondicion = " WHERE YearGenerado = ?"
+        If Status <> "" Then StrCondicion = StrCondicion & " AND Status = ?"
+        StrSQL = "SELECT Id_Cedula, Fecha_Mov, Observaciones, Fecha_Proceso FROM " & Tabla & StrCondicion & " ORDER BY Id_Cedula"
+        ' Las altas llevan sus vehículos en Tbl_Vehiculos; bajas y transferencias, en su relación.
+        If TablaDetalle = "Tbl_Vehiculos" Then
+            Relacion = "V"
+            StrDetalle = "(Tbl_Vehiculos AS V"
+        Else
+            Relacion = "R"
+            StrDetalle = "((" & TablaDetalle & " AS R INNER JOIN Tbl_Vehiculos AS V ON R.No_Economico = V.No_Economico)"
+        End If
+        StrDetalle = "SELECT V.No_Economico, V.Modelo, V.Serie, M.Descripcion_Mar, T.Descripcion_Tipo FROM " & StrDetalle & _
+            " LEFT JOIN cat_marca AS M ON V.Cve_Marca = M.Cve_Marca) LEFT JOIN cat_tipo AS T ON V.Cve_Tipo = T.Cve_Tipo" & _
+            " WHERE " & Relacion & ".Id_Cedula IN (SELECT Id_Cedula FROM " & Tabla & StrCondicion & ")"
+
+        Dim Ejercicio As Integer = AnioActual
+        If CmbYearEjercicio.Text <> "" Then Ejercicio = CInt(CmbYearEjercicio.Text)
+        Dim Conexion As OleDbConnection = AbrirConexion()
+        Dim AdapCedulas As New OleDbDataAdapter(StrSQL, Conexion)
+        Dim AdapDetalles As New OleDbDataAdapter(StrDetalle, Conexion)
+        For Each Comando As OleDbCommand In New OleDbCommand() {AdapCedulas.SelectCommand, AdapDetalles.SelectCommand}
+            Comando.Parameters.Add("YearGenerado", Ejercicio)
+            If Status <> "" Then Comando.Parameters.Add("Status", Status)
+        Next
+        Dim Cedulas As New DataTable
+        AdapCedulas.Fill(Cedulas)
+        DstCedulas = New DataSet
+        AdapDetalles.Fill(DstCedulas, TablaDetalle)
+        Conexion.Close()
+
+        For Each Fila As DataRow In Cedulas.Rows
+            Dim Elemento As New ListViewItem(CStr(Fila("Id_Cedula")))
+            Elemento.SubItems.Add(Fila("Fecha_Mov").ToString())
+            Elemento.SubItems.Add(Fila("Observaciones").ToString())
+            Elemento.SubItems.Add(Fila("Fecha_Proceso").ToString())
+            LvCedulas.Items.Add(Elemento)
+        Next
+        DGDetalles.SetDataBinding(DstCedulas, TablaDetalle)
+        BtnEnviar.Enabled = mnuPorEnviar.Checked Or mnuRechazadas.Checked
+        BtnActualizar.Enabled = mnuTodas.Checked Or mnuEnviadas.Checked
+        BtnAcuse.Enabled = mnuProcesadas.Checked
+    End Sub
+
+#End Region
+
+#Region " Menús "
+
+    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+        If OFDAbrirArchivo.ShowDialog() = DialogResult.OK Then
+            Path = OFDAbrirArchivo.FileName
+            SaveSetting(Application.ProductName, "Configuración", "Path", Path)
+            CargarBaseDeDatos()
+        End If
+    End Sub
+
+    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
+        Inicializar()
+    End Sub
+
+    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
+        Dim FrmConf As New FrmConfiguracion
+        FrmConf.ShowDialog()
+    End Sub
+
+    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+        MsgBox(Application.ProductName & vbCrLf & "Versión " & Application.ProductVersion, MsgBoxStyle.Information, "Acerca de...")
+    End Sub
+
+    ''' <summary>
+    ''' Las cinco vistas del menú Ver: queda marcada la elegida y se vuelve a llenar la lista.
+    ''' </summary>
+    Private Sub mnuVer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTodas.Click, mnuPorEnviar.Click, mnuEnviadas.Click, mnuProcesadas.Click, mnuRechazadas.Click
+        For Each Opcion As MenuItem In New MenuItem() {mnuTodas, mnuPorEnviar, mnuEnviadas, mnuProcesadas, mnuRechazadas}
+            Opcion.Checked = Opcion Is sender
+        Next
+        Inicializar()
+    End Sub
+
+#End Region
 
 End Class

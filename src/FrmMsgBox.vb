@@ -7,6 +7,8 @@ Public Class FrmMsgBox
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        ' FrmMsgBox.resx no trae las imágenes de la lista; el botón Detalles toma imágenes en blanco.
+        ImageList1.Images.AddRange(New Image() {New Bitmap(16, 16), New Bitmap(16, 16)})
     End Sub
 
     Private Sub BtnDetalles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDetalles.Click
