@@ -335,7 +335,7 @@ Partial Public Class Btn
         Dim my_OleDbCommand_Update As OleDbCommand
         Dim proxyCedulaBaja As ProxyCedulaBajas.CedulaBajasWse
         Dim FrmLogin As loginForm
-        Dim my_DataSet_Actualiza As DataSet
+        Dim my_DataSet_Actualiza As Object
 
         seleccion_De_Sql_ListView = SqlListView()
         proxyCedulaBaja = New ProxyCedulaBajas.CedulaBajasWse
@@ -394,7 +394,7 @@ Partial Public Class Btn
 
         Dim FrmLogin As loginForm
         Dim proxyCedulaAlta As ProxyCedulaAltas.CedulaAltasWse
-        Dim my_DataSet_CedulaAlta As DataSet
+        Dim my_DataSet_CedulaAlta As Object
 
         'Aquì se coloca el codigo para filtrar los elementos a movhvajo
         seleccion_De_Sql_ListView = "select Id_Cedula,Cve_Dep,YearGenerado,NoCedula,Fecha_Mov, Status,Observaciones,Fecha_Proceso,Autenticidad,Tipo  from Tbl_CedulaAlta where "
