@@ -149,6 +149,11 @@ Public Module Ayudante
                End Sub
     End Function
 
+    ''' <summary>El texto de un mensaje de MsgBox (en Mono, un campo privado de su forma).</summary>
+    Public Function TextoDelMensaje(ByVal Mensaje As Form) As String
+        Return CStr(Mensaje.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Mensaje))
+    End Function
+
     ''' <summary>Cierra un mensaje.</summary>
     Public ReadOnly Cerrar As Action(Of Form) = Sub(f) f.Close()
 End Module
