@@ -136,7 +136,7 @@ Partial Public Class Btn
     End Function
 
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
-        Login.Show()
+        Login.ShowDialog()
     End Sub
 
     Public Sub LlenarAutenticidad(ByRef dst As DataSet, ByVal TokenDeAutenticidad As String)

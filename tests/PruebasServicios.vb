@@ -81,14 +81,22 @@ Public Class PruebasServicios
         Assert.Equal("T", Consultar(Base, "SELECT TipMov FROM Tbl_Vehiculos WHERE No_Economico = 'V-002'"))
     End Sub
 
+    ''' <summary>
+    ''' El usuario de Archivo > Establecer Usuario y Contraseña se usa sin volver a preguntarlo; con
+    ''' una contraseña incorrecta sale el error, nada cambia y el siguiente envío lo vuelve a pedir.
+    ''' </summary>
     <Fact>
-    Public Sub ContrasenaIncorrectaMuestraElErrorYNoCambiaNada()
+    Public Sub ElUsuarioDelMenuSeUsaAlEnviarYTrasUnErrorSeVuelveAPedir()
+        ConDialogos(Sub() Menu(Ventana, "Archivo", "Establecer Usuario y Contraseña..."), Entrar("otra"))
+        Buscar(Of RadioButton)(Ventana, "RbCedulaBajas").PerformClick()
         Menu(Ventana, "Ver", "Cédulas Por Enviar")
-        Marcar(Ventana, "A-001")
-        Dim Dialogos As List(Of Form) = ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Entrar("otra"), Cerrar)
-        Assert.IsType(Of FrmMsgBox)(Dialogos(1))
-        Assert.Equal("Usuario o contraseña incorrectos.", Buscar(Of Label)(Dialogos(1), "lblMessage").Text)
-        Assert.Equal("S", Status("Tbl_CedulaAlta", "A-001"))
-        Assert.Equal("A-001,A-002", Lista(Ventana))
+        Marcar(Ventana, "B-001")
+        Dim Dialogos As List(Of Form) = ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Cerrar)
+        Assert.IsType(Of FrmMsgBox)(Dialogos(0))
+        Assert.Equal("Usuario o contraseña incorrectos.", Buscar(Of Label)(Dialogos(0), "lblMessage").Text)
+        Assert.Equal("S", Status("Tbl_CedulaBaja", "B-001"))
+        Marcar(Ventana, "B-001")
+        ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Entrar(), Cerrar)
+        Assert.Equal("E", Status("Tbl_CedulaBaja", "B-001"))
     End Sub
 End Class
