@@ -14,28 +14,13 @@ Namespace Global.System.Data.OleDb
     Public Enum OleDbType
         VarWChar
         VarChar
-        WChar
-        [Char]
         LongVarChar
-        LongVarWChar
         DBTimeStamp
         DBDate
-        [Date]
         [Integer]
         SmallInt
-        TinyInt
         UnsignedTinyInt
-        BigInt
         Currency
-        [Decimal]
-        Numeric
-        [Double]
-        [Single]
-        [Boolean]
-        Binary
-        LongVarBinary
-        VarBinary
-        Guid
     End Enum
 
     Public Class OleDbConnection
