@@ -3,9 +3,6 @@
 ' de conexión estilo Jet solo toma "Data Source"; Provider y la contraseña se ignoran.
 ' Los "?" del SQL se enlazan por posición con los parámetros, en el orden de la colección.
 
-Imports System.Collections
-Imports System.Collections.Generic
-Imports System.Data
 Imports System.Data.Common
 Imports Mono.Data.Sqlite
 
