@@ -42,7 +42,10 @@ Partial Public Class Btn
             DataGrid1.DataSource = dts
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
 
+        Finally
+            CnTransferencia.Close()
         End Try
         ' Written to the current working directory and overwritten on every send. The dataset is
         ' then reloaded from this file, so what is sent is exactly what the file holds.
@@ -53,9 +56,9 @@ Partial Public Class Btn
         Dim Transferencias As New ProxyCedulaTransferencias.CedulaTransferenciasWse
         Dim Procesada As DataSet
 
-        ' A new loginForm is made here, so this check reads that instance's Token, not the shared
-        ' Login field used by the other routines.
-        Dim LoginF As New loginForm
+        ' LoginF is the shared Login used by the other routines, so a login already made is reused
+        ' and the error paths below clear this same token.
+        Dim LoginF As loginForm = Login
         If LoginF.Token Is Nothing Then
             ' Cancelling stops the send. The XML file above has already been written by then.
             If LoginF.ShowDialog() = DialogResult.Cancel Then
@@ -119,6 +122,7 @@ Partial Public Class Btn
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        DatosCommand.Connection.Close()
 
     End Sub
 
@@ -152,7 +156,10 @@ Partial Public Class Btn
             DataGrid1.DataSource = dts
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
 
+        Finally
+            CnTransferencia.Close()
         End Try
         dts.WriteXml("BajaVehiculos.xml")
         dts.Clear()
@@ -219,6 +226,7 @@ Partial Public Class Btn
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        DatosCommand.Connection.Close()
     End Sub
 
     ''' <summary>
@@ -269,6 +277,9 @@ Partial Public Class Btn
             DataGrid1.DataSource = dts
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
+        Finally
+            CnTransferencia.Close()
         End Try
         ' The second schema is loaded into the filled dataset before it is written out, so the
         ' file and the send follow both schemas.
@@ -337,6 +348,7 @@ Partial Public Class Btn
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        DatosCommand.Connection.Close()
 
         'mensaje de fin de transferencia
 

@@ -39,7 +39,12 @@ Partial Public Class Btn
 
         SeguridadCliente.ConfigureProxy(proxy, Login.token, "T")
 
-        my_DataSet_CedulaTransferencia = proxy.EstadoCedula(seleccion_De_Sql_ListView)
+        Try
+            my_DataSet_CedulaTransferencia = proxy.EstadoCedula(seleccion_De_Sql_ListView)
+        Catch ex As Exception
+            MensajeError("Error de envio", ex.Message, ex.ToString())
+            Exit Function
+        End Try
 
         'Conecta el Comando con la Fuente de Datos
         my_OleDbCommand_Update.Connection = AbrirConexion()
@@ -139,7 +144,12 @@ Partial Public Class Btn
 
 
         SeguridadCliente.ConfigureProxy(proxyCedulaBaja, Login.token, "B")
-        my_DataSet_Actualiza = proxyCedulaBaja.EstadoCedula(seleccion_De_Sql_ListView)
+        Try
+            my_DataSet_Actualiza = proxyCedulaBaja.EstadoCedula(seleccion_De_Sql_ListView)
+        Catch ex As Exception
+            MensajeError("Error de envio", ex.Message, ex.ToString())
+            Exit Function
+        End Try
         my_OleDbDA_Cedula = New OleDbDataAdapter
         my_OleDbCommand_Update = New OleDbCommand
 
@@ -340,7 +350,7 @@ Partial Public Class Btn
         seleccion_De_Sql_ListView = SqlListView()
         proxyCedulaBaja = New ProxyCedulaBajas.CedulaBajasWse
 
-        FrmLogin = New loginForm
+        FrmLogin = Login
         If IsNothing(FrmLogin.token) Then
             If FrmLogin.ShowDialog() = DialogResult.Cancel Then
                 Exit Function
@@ -416,7 +426,7 @@ Partial Public Class Btn
 
         'Inicializa el Servicio Web de las Altas
         proxyCedulaAlta = New ProxyCedulaAltas.CedulaAltasWse
-        FrmLogin = New loginForm
+        FrmLogin = Login
         If IsNothing(FrmLogin.token) Then
             If FrmLogin.ShowDialog() = DialogResult.Cancel Then
                 Exit Function
@@ -513,7 +523,7 @@ Partial Public Class Btn
         ElseIf RbCedulaTransferencia.Checked Then
 
             FmVisor.Archivo = "FormatoTransferenciaRecibido"
-            FmVisor.SelectionFormula = CrearSelectionFormulaBaja()
+            FmVisor.SelectionFormula = Replace(CrearSelectionFormulaBaja(), "{Tbl_CedulaBaja.", "{Tbl_CedulaTransferencia.")
         End If
 
 

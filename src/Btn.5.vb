@@ -32,7 +32,12 @@ Partial Public Class Btn
         SeguridadCliente.ConfigureProxy(Ws, LoginR.token, "T")
 
         Dim dsVehiculos As System.Data.DataSet
-        dsVehiculos = Ws.RecuperarVehiculosTransferidos(StrDependencia)
+        Try
+            dsVehiculos = Ws.RecuperarVehiculosTransferidos(StrDependencia)
+        Catch ex As Exception
+            MensajeError("Error de envio", ex.Message, ex.ToString())
+            Exit Sub
+        End Try
         dsVehiculos.WriteXml("TransfVehiculos.xml")
         dsVehiculos.Clear()
         dsVehiculos.ReadXml("TransfVehiculos.xml")
@@ -74,10 +79,10 @@ Partial Public Class Btn
         oAdapter.UpdateCommand = oCmd
 
         oAdapter.TableMappings.Add("Table", "Tbl_Firma")
-        oAdapter.TableMappings(0).ColumnMappings.Add("EMISOR", "Status")
-        oAdapter.TableMappings(0).ColumnMappings.Add("NUM_SERIE_FIRMANTE", "Observaciones")
-        oAdapter.TableMappings(0).ColumnMappings.Add("NOMBRE_FIRMANTE", "Fecha_Proceso")
-        oAdapter.TableMappings(0).ColumnMappings.Add("HORA", "Autenticidad")
+        oAdapter.TableMappings(0).ColumnMappings.Add("EMISOR", "EMISOR")
+        oAdapter.TableMappings(0).ColumnMappings.Add("NUM_SERIE_FIRMANTE", "NUM_SERIE_FIRMANTE")
+        oAdapter.TableMappings(0).ColumnMappings.Add("NOMBRE_FIRMANTE", "NOMBRE_FIRMANTE")
+        oAdapter.TableMappings(0).ColumnMappings.Add("HORA", "HORA")
         oAdapter.TableMappings(0).ColumnMappings.Add("SECUENCIA", "SECUENCIA")
         oAdapter.TableMappings(0).ColumnMappings.Add("RECIBO_CRIPTOGRAFICO", "RECIBO_CRIPTOGRAFICO")
         oAdapter.TableMappings(0).ColumnMappings.Add("Id_Cedula", "Id_Cedula")
@@ -89,6 +94,7 @@ Partial Public Class Btn
         Catch ex As System.Exception
             MsgBox(ex.ToString)
         End Try
+        oCmd.Connection.Close()
         Return Nothing
     End Function
 
@@ -101,6 +107,7 @@ Partial Public Class Btn
         Dim MyDataAdapter As New System.Data.OleDb.OleDbDataAdapter(sSQL, AbrirConexion)
         Dim MiDataset As New System.Data.DataSet
         MyDataAdapter.Fill(MiDataset)
+        MyDataAdapter.SelectCommand.Connection.Close()
         Dim PathArchivoSalida As String
 
 
@@ -163,6 +170,7 @@ Partial Public Class Btn
         End If
         FormMsg.Text = Titulo
         FormMsg.ShowDialog()
+        FormMsg.Dispose()
     End Function
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click

@@ -88,8 +88,9 @@ Public Class FrmConfiguracion
             ProxyPort = 0
         Else
             ProxyHost = TxtDireccion.Text
-            ' The port text must be a whole number, or CInt throws before any setting is written.
-            ProxyPort = CInt(TxtPuerto.Text)
+            ' Val takes the leading number of the port text; an empty or non-numeric text stores "0",
+            ' as an unchecked proxy does.
+            ProxyPort = Val(TxtPuerto.Text)
         End If
         SaveSetting(Application.ProductName, "Configuración", "ProxyHost", ProxyHost)
         SaveSetting(Application.ProductName, "Configuración", "ProxyPort", ProxyPort.ToString)

@@ -293,7 +293,7 @@ Public Class Seguridad
 
         Next
 
-        For lngCount = 0 To lngMessageLength \ 4
+        For lngCount = 0 To Math.Min(lngMessageLength \ 4, 15)
 
             For j = 4 To 1 Step -1
 
@@ -307,7 +307,7 @@ Public Class Seguridad
 
         Next
 
-        X(15).WordByte(1) = lngMessageLength * 8
+        X(15).WordByte(1) = (lngMessageLength * 8) Mod 256
 
         For k = 16 To 79
 

@@ -16,6 +16,7 @@ Module [Global]
         End If
         FormMsg.Text = Titulo
         FormMsg.ShowDialog()
+        FormMsg.Dispose()
     End Function
 
 End Module

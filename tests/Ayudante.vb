@@ -84,12 +84,14 @@ Public Module Ayudante
 
     ''' <summary>
     ''' Ejecuta la acción contestando, en orden, los diálogos modales que abra: cada diálogo nuevo lo
-    ''' recibe el siguiente manejador. Regresa los diálogos contestados.
+    ''' recibe el siguiente manejador. Regresa los diálogos contestados. Si un manejador falla, su
+    ''' diálogo se cierra y la falla sale de aquí, en vez de quedar en el ciclo del diálogo.
     ''' </summary>
     Public Function ConDialogos(ByVal Accion As Action, ByVal ParamArray Manejadores() As Action(Of Form)) As List(Of Form)
         Dim Pendientes As New Queue(Of Action(Of Form))(Manejadores)
         Dim Vistos As New List(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim Contestados As New List(Of Form)
+        Dim Falla As Exception = Nothing
         Dim Reloj As New Timer
         Reloj.Interval = 50
         AddHandler Reloj.Tick, Sub()
@@ -98,7 +100,14 @@ Public Module Ayudante
                                    Vistos.Add(Nuevo)
                                    Contestados.Add(Nuevo)
                                    Dim Manejador As Action(Of Form) = Pendientes.Dequeue()
-                                   Nuevo.BeginInvoke(Sub() Manejador(Nuevo))
+                                   Nuevo.BeginInvoke(Sub()
+                                                         Try
+                                                             Manejador(Nuevo)
+                                                         Catch ex As Exception
+                                                             Falla = ex
+                                                             Nuevo.Close()
+                                                         End Try
+                                                     End Sub)
                                End Sub
         Reloj.Start()
         Try
@@ -106,6 +115,7 @@ Public Module Ayudante
         Finally
             Reloj.Stop()
         End Try
+        If Falla IsNot Nothing Then Throw New Exception("Falló la respuesta a un diálogo.", Falla)
         Assert.Empty(Pendientes)
         Return Contestados
     End Function

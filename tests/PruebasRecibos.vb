@@ -16,14 +16,14 @@ Public Class PruebasRecibos
     <Fact>
     Public Sub AcuseDeReciboDaAlVisorElReporteDelTipoYLasCedulasMarcadas()
         Menu(Ventana, "Ver", "Cédulas Procesadas")
-        For Each Caso As String() In New String()() {New String() {"RbCedulaAltas", "A-003", "A-004", "FormatoRecibido"},
-                                                   New String() {"RbCedulaBajas", "B-003", "B-004", "FormatoBajaRecibido"},
-                                                   New String() {"RbCedulaTransferencia", "T-003", "T-004", "FormatoTransferenciaRecibido"}}
+        For Each Caso As String() In New String()() {New String() {"RbCedulaAltas", "A-003", "A-004", "FormatoRecibido", "Tbl_CedulaAlta"},
+                                                   New String() {"RbCedulaBajas", "B-003", "B-004", "FormatoBajaRecibido", "Tbl_CedulaBaja"},
+                                                   New String() {"RbCedulaTransferencia", "T-003", "T-004", "FormatoTransferenciaRecibido", "Tbl_CedulaTransferencia"}}
             Buscar(Of RadioButton)(Ventana, Caso(0)).PerformClick()
             Marcar(Ventana, Caso(1), Caso(2))
             Clic(Ventana, "BtnAcuse")
             Assert.Equal(Caso(3), Visor.Archivo)
-            Assert.Matches("^ \{Tbl_\w+\.Id_Cedula\}='" & Caso(1) & "' OR  \{Tbl_\w+\.Id_Cedula\}='" & Caso(2) & "'$", Visor.SelectionFormula)
+            Assert.Equal(" {" & Caso(4) & ".Id_Cedula}='" & Caso(1) & "' OR  {" & Caso(4) & ".Id_Cedula}='" & Caso(2) & "'", Visor.SelectionFormula)
             Dim Texto As String = Buscar(Of TextBox)(Visor, "CrystalReportViewer1").Text
             Assert.Contains(Caso(3) & ".rpt", Texto)
             Assert.Contains(Visor.SelectionFormula, Texto)

@@ -36,7 +36,7 @@ Public Class PruebasServicios
         Menu(Ventana, "Ver", "Cédulas Rechazadas")
         Assert.Equal("A-002", Lista(Ventana))
         Marcar(Ventana, "A-002")
-        ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Entrar(), Cerrar)
+        ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Cerrar)
         Assert.Equal("S", Status("Tbl_CedulaAlta", "A-002"))
     End Sub
 
@@ -60,7 +60,7 @@ Public Class PruebasServicios
 
         Menu(Ventana, "Ver", "Cédulas Rechazadas")
         Marcar(Ventana, "B-002")
-        ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Entrar(), Cerrar)
+        ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Cerrar)
         Assert.Equal("S", Status("Tbl_CedulaBaja", "B-002"))
     End Sub
 
@@ -70,7 +70,7 @@ Public Class PruebasServicios
         Buscar(Of RadioButton)(Ventana, "RbCedulaTransferencia").PerformClick()
         Menu(Ventana, "Ver", "Cédulas Por Enviar")
         Marcar(Ventana, "T-001", "T-002")
-        ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Entrar(), Cerrar)
+        ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Cerrar)
         Assert.Equal("E,E", Status("Tbl_CedulaTransferencia", "T-001", "T-002"))
 
         Menu(Ventana, "Ver", "Todas las Cédulas")
@@ -81,19 +81,39 @@ Public Class PruebasServicios
         Assert.Equal("T", Consultar(Base, "SELECT TipMov FROM Tbl_Vehiculos WHERE No_Economico = 'V-002'"))
     End Sub
 
+    ''' <summary>Con un usuario rechazado, Actualizar Estado muestra el error y no cambia nada.</summary>
+    <Fact>
+    Public Sub UnUsuarioRechazadoNoActualizaElEstado()
+        For Each Caso As String() In New String()() {New String() {"RbCedulaBajas", "B-003", "Tbl_CedulaBaja"},
+                                                   New String() {"RbCedulaTransferencia", "T-003", "Tbl_CedulaTransferencia"}}
+            Buscar(Of RadioButton)(Ventana, Caso(0)).PerformClick()
+            Menu(Ventana, "Ver", "Todas las Cédulas")
+            Marcar(Ventana, Caso(1))
+            Dim Dialogos As List(Of Form) = ConDialogos(Sub() Clic(Ventana, "BtnActualizar"), Entrar("otra"), Cerrar)
+            Assert.IsType(Of FrmMsgBox)(Dialogos(1))
+            Assert.Equal("P", Status(Caso(2), Caso(1)))
+        Next
+    End Sub
+
     ''' <summary>
     ''' El usuario de Archivo > Establecer Usuario y Contraseña se usa sin volver a preguntarlo; con
-    ''' una contraseña incorrecta sale el error, nada cambia y el siguiente envío lo vuelve a pedir.
+    ''' una contraseña incorrecta (aquí de 40 caracteres) sale el error, nada cambia y el siguiente
+    ''' envío lo vuelve a pedir.
     ''' </summary>
     <Fact>
     Public Sub ElUsuarioDelMenuSeUsaAlEnviarYTrasUnErrorSeVuelveAPedir()
-        ConDialogos(Sub() Menu(Ventana, "Archivo", "Establecer Usuario y Contraseña..."), Entrar("otra"))
+        ConDialogos(Sub() Menu(Ventana, "Archivo", "Establecer Usuario y Contraseña..."), Entrar(New String("x"c, 40)))
         Buscar(Of RadioButton)(Ventana, "RbCedulaBajas").PerformClick()
         Menu(Ventana, "Ver", "Cédulas Por Enviar")
         Marcar(Ventana, "B-001")
-        Dim Dialogos As List(Of Form) = ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Cerrar)
+        ' FrmMsgBox se desecha al cerrarse: su mensaje se lee mientras está abierto.
+        Dim Mensaje As String = Nothing
+        Dim Dialogos As List(Of Form) = ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Sub(f)
+                                                                                           Mensaje = Buscar(Of Label)(f, "lblMessage").Text
+                                                                                           f.Close()
+                                                                                       End Sub)
         Assert.IsType(Of FrmMsgBox)(Dialogos(0))
-        Assert.Equal("Usuario o contraseña incorrectos.", Buscar(Of Label)(Dialogos(0), "lblMessage").Text)
+        Assert.Equal("Usuario o contraseña incorrectos.", Mensaje)
         Assert.Equal("S", Status("Tbl_CedulaBaja", "B-001"))
         Marcar(Ventana, "B-001")
         ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Entrar(), Cerrar)

@@ -20,7 +20,7 @@ Public Class PruebasVehiculos
         Buscar(Of RadioButton)(Ventana, "RbCedulaTransferencia").PerformClick()
         Menu(Ventana, "Ver", "Cédulas Por Enviar")
         Marcar(Ventana, "T-001")
-        ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Entrar(), Cerrar)
+        ConDialogos(Sub() Clic(Ventana, "BtnEnviar"), Cerrar)
         Menu(Ventana, "Ver", "Todas las Cédulas")
         Marcar(Ventana, "T-001")
         ConDialogos(Sub() Clic(Ventana, "BtnActualizar"), Entrar())
@@ -38,7 +38,8 @@ Public Class PruebasVehiculos
 
     <Fact>
     Public Sub UnUsuarioRechazadoNoRecuperaNada()
-        ConDialogos(Sub() Assert.ThrowsAny(Of Web.Services.Protocols.SoapException)(Sub() Clic(Ventana, "Btn_RecupVehiculos")), Entrar("otra"))
+        Dim Dialogos As List(Of Form) = ConDialogos(Sub() Clic(Ventana, "Btn_RecupVehiculos"), Entrar("otra"), Cerrar)
+        Assert.IsType(Of FrmMsgBox)(Dialogos(1))
         Assert.Equal("", Consultar(Base, "SELECT No_Economico FROM Tmp_Vehiculos"))
     End Sub
 

@@ -74,9 +74,14 @@ Public Class PruebasVentana
         ConDialogos(Sub() Menu(Ventana, "Archivo", "Opciones de Internet"),
                     Sub(f)
                         Buscar(Of TextBox)(f, "TxtWSURLB").Text = "http://127.0.0.1:9/vehiculosservices/cedulaBajas.asmx"
+                        ' Proxy marcado con el puerto vacío: se guarda el puerto 0.
+                        Buscar(Of CheckBox)(f, "ChkProxy").Checked = True
+                        Buscar(Of TextBox)(f, "TxtDireccion").Text = "proxy.local"
+                        Buscar(Of TextBox)(f, "TxtPuerto").Text = ""
                         Clic(f, "BtnAceptar")
                     End Sub)
         Assert.Equal("http://127.0.0.1:9/vehiculosservices/cedulaBajas.asmx", GetSetting(Application.ProductName, "Configuración", "ProxyURLB", ""))
+        Assert.Equal("proxy.local:0", GetSetting(Application.ProductName, "Configuración", "ProxyHost", "") & ":" & GetSetting(Application.ProductName, "Configuración", "ProxyPort", ""))
         Dim Dialogos As List(Of Form) = ConDialogos(Sub() Menu(Ventana, "Ayuda", "Acerca de..."), Cerrar)
         Assert.Equal("Acerca de...", Dialogos(0).Text)
     End Sub
