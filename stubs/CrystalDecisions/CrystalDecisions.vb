@@ -1,7 +1,7 @@
 ' Sustituto simple de Crystal Reports, un motor de reportes para Windows que ningún registro de
 ' paquetes sirve y que no se reconstruye aquí. No lee ni dibuja el archivo .rpt: su visor muestra,
 ' como texto, el reporte que se le dio y la fórmula de selección de registros. Sólo tiene los
-' miembros que llama FormVisor y los tres espacios de nombres que importa Btn.2.vb.
+' miembros que llama FormVisor y los tres espacios de nombres que importa Btn.Designer.vb.
 Namespace CrystalDecisions.CrystalReports.Engine
 
     Public Class ReportDocument

@@ -2,11 +2,6 @@ Imports System.Data.OleDb
 Partial Public Class Btn
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-
-#End Region
-
     'Funcion que Actualiza el status de las cedulas de Transferencia que se capturaron en la aplicacion
     'Osea actualiza el estatus de las Cedulas: Exitosas o Rechazadas
     Public Function ActualizarEstadoTransferencia()

@@ -8,10 +8,6 @@ Imports System.Security.Principal
 Partial Public Class Btn
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     ''' <summary>
     ''' Sends the checked transfer records and their related vehicle rows, then writes the service's
     ''' verdict back into Tbl_CedulaTransferencia.
