@@ -49,30 +49,30 @@ Partial Public Class Btn
         Me.DataGridTextBoxColumn15 = New System.Windows.Forms.DataGridTextBoxColumn
         Me.TtipEstados = New System.Windows.Forms.ToolTip(Me.components)
         Me.MainMenu1 = New System.Windows.Forms.MainMenu
-        Me.MenuItem1 = New System.Windows.Forms.MenuItem
-        Me.MenuItem3 = New System.Windows.Forms.MenuItem
-        Me.MenuItem8 = New System.Windows.Forms.MenuItem
-        Me.MenuItem9 = New System.Windows.Forms.MenuItem
-        Me.MenuItem14 = New System.Windows.Forms.MenuItem
+        Me.mnuArchivo = New System.Windows.Forms.MenuItem
+        Me.mnuAbrir = New System.Windows.Forms.MenuItem
+        Me.mnuRefrescar = New System.Windows.Forms.MenuItem
+        Me.mnuUsuario = New System.Windows.Forms.MenuItem
+        Me.mnuActualizarVehiculos = New System.Windows.Forms.MenuItem
         Me.MenuItem11 = New System.Windows.Forms.MenuItem
-        Me.MenuItem10 = New System.Windows.Forms.MenuItem
+        Me.mnuOpciones = New System.Windows.Forms.MenuItem
         Me.MenuItem4 = New System.Windows.Forms.MenuItem
-        Me.MenuItem7 = New System.Windows.Forms.MenuItem
-        Me.MenuItem2 = New System.Windows.Forms.MenuItem
+        Me.mnuSalir = New System.Windows.Forms.MenuItem
+        Me.mnuVer = New System.Windows.Forms.MenuItem
         Me.mnuTodas = New System.Windows.Forms.MenuItem
         Me.mnuPorEnviar = New System.Windows.Forms.MenuItem
         Me.mnuEnviadas = New System.Windows.Forms.MenuItem
         Me.mnuProcesadas = New System.Windows.Forms.MenuItem
         Me.mnuRechazadas = New System.Windows.Forms.MenuItem
         Me.MenuItem12 = New System.Windows.Forms.MenuItem
-        Me.MenuItem13 = New System.Windows.Forms.MenuItem
-        Me.MenuItem5 = New System.Windows.Forms.MenuItem
-        Me.MenuItem6 = New System.Windows.Forms.MenuItem
+        Me.mnuResguardos = New System.Windows.Forms.MenuItem
+        Me.mnuAyuda = New System.Windows.Forms.MenuItem
+        Me.mnuAcercaDe = New System.Windows.Forms.MenuItem
         Me.BtnAcuse = New System.Windows.Forms.Button
         Me.ImgButtons = New System.Windows.Forms.ImageList(Me.components)
         Me.BtnActualizar = New System.Windows.Forms.Button
         Me.BtnEnviar = New System.Windows.Forms.Button
-        Me.DataGrid1 = New System.Windows.Forms.DataGrid
+        Me.DGEnvio = New System.Windows.Forms.DataGrid
         Me.Btn_RecupVehiculos = New System.Windows.Forms.Button
         Me.AdapVehiculos = New System.Data.OleDb.OleDbDataAdapter
         Me.OleDbDeleteCommand1 = New System.Data.OleDb.OleDbCommand
@@ -84,7 +84,7 @@ Partial Public Class Btn
         Me.BtnCertificado = New System.Windows.Forms.Button
         Me.GrpOpciones.SuspendLayout()
         CType(Me.DGDetalles, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.DataGrid1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DGEnvio, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'GrpOpciones
@@ -366,59 +366,59 @@ Partial Public Class Btn
         '
         'MainMenu1
         '
-        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem1, Me.MenuItem2, Me.MenuItem5})
+        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuArchivo, Me.mnuVer, Me.mnuAyuda})
         '
-        'MenuItem1
+        'mnuArchivo
         '
-        Me.MenuItem1.Index = 0
-        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem3, Me.MenuItem8, Me.MenuItem9, Me.MenuItem14, Me.MenuItem11, Me.MenuItem10, Me.MenuItem4, Me.MenuItem7})
-        Me.MenuItem1.Text = "&Archivo"
+        Me.mnuArchivo.Index = 0
+        Me.mnuArchivo.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuAbrir, Me.mnuRefrescar, Me.mnuUsuario, Me.mnuActualizarVehiculos, Me.MenuItem11, Me.mnuOpciones, Me.MenuItem4, Me.mnuSalir})
+        Me.mnuArchivo.Text = "&Archivo"
         '
-        'MenuItem3
+        'mnuAbrir
         '
-        Me.MenuItem3.Index = 0
-        Me.MenuItem3.Text = "Abrir Archivo de Base de Datos..."
+        Me.mnuAbrir.Index = 0
+        Me.mnuAbrir.Text = "Abrir Archivo de Base de Datos..."
         '
-        'MenuItem8
+        'mnuRefrescar
         '
-        Me.MenuItem8.Index = 1
-        Me.MenuItem8.Text = "Refrescar Información"
+        Me.mnuRefrescar.Index = 1
+        Me.mnuRefrescar.Text = "Refrescar Información"
         '
-        'MenuItem9
+        'mnuUsuario
         '
-        Me.MenuItem9.Index = 2
-        Me.MenuItem9.Text = "Establecer Usuario y Contraseña..."
+        Me.mnuUsuario.Index = 2
+        Me.mnuUsuario.Text = "Establecer Usuario y Contraseña..."
         '
-        'MenuItem14
+        'mnuActualizarVehiculos
         '
-        Me.MenuItem14.Index = 3
-        Me.MenuItem14.Text = "Actualizar Datos de Vehículos"
+        Me.mnuActualizarVehiculos.Index = 3
+        Me.mnuActualizarVehiculos.Text = "Actualizar Datos de Vehículos"
         '
         'MenuItem11
         '
         Me.MenuItem11.Index = 4
         Me.MenuItem11.Text = "-"
         '
-        'MenuItem10
+        'mnuOpciones
         '
-        Me.MenuItem10.Index = 5
-        Me.MenuItem10.Text = "Opciones de Internet"
+        Me.mnuOpciones.Index = 5
+        Me.mnuOpciones.Text = "Opciones de Internet"
         '
         'MenuItem4
         '
         Me.MenuItem4.Index = 6
         Me.MenuItem4.Text = "-"
         '
-        'MenuItem7
+        'mnuSalir
         '
-        Me.MenuItem7.Index = 7
-        Me.MenuItem7.Text = "&Salir"
+        Me.mnuSalir.Index = 7
+        Me.mnuSalir.Text = "&Salir"
         '
-        'MenuItem2
+        'mnuVer
         '
-        Me.MenuItem2.Index = 1
-        Me.MenuItem2.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuTodas, Me.mnuPorEnviar, Me.mnuEnviadas, Me.mnuProcesadas, Me.mnuRechazadas, Me.MenuItem12, Me.MenuItem13})
-        Me.MenuItem2.Text = "&Ver"
+        Me.mnuVer.Index = 1
+        Me.mnuVer.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuTodas, Me.mnuPorEnviar, Me.mnuEnviadas, Me.mnuProcesadas, Me.mnuRechazadas, Me.MenuItem12, Me.mnuResguardos})
+        Me.mnuVer.Text = "&Ver"
         '
         'mnuTodas
         '
@@ -452,21 +452,21 @@ Partial Public Class Btn
         Me.MenuItem12.Index = 5
         Me.MenuItem12.Text = "-"
         '
-        'MenuItem13
+        'mnuResguardos
         '
-        Me.MenuItem13.Index = 6
-        Me.MenuItem13.Text = "Transferencia de Resguardos"
+        Me.mnuResguardos.Index = 6
+        Me.mnuResguardos.Text = "Transferencia de Resguardos"
         '
-        'MenuItem5
+        'mnuAyuda
         '
-        Me.MenuItem5.Index = 2
-        Me.MenuItem5.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem6})
-        Me.MenuItem5.Text = "Ayuda"
+        Me.mnuAyuda.Index = 2
+        Me.mnuAyuda.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuAcercaDe})
+        Me.mnuAyuda.Text = "Ayuda"
         '
-        'MenuItem6
+        'mnuAcercaDe
         '
-        Me.MenuItem6.Index = 0
-        Me.MenuItem6.Text = "Acerca de..."
+        Me.mnuAcercaDe.Index = 0
+        Me.mnuAcercaDe.Text = "Acerca de..."
         '
         'BtnAcuse
         '
@@ -513,15 +513,15 @@ Partial Public Class Btn
         Me.BtnEnviar.TabIndex = 17
         Me.BtnEnviar.Text = "Enviar"
         '
-        'DataGrid1
+        'DGEnvio
         '
-        Me.DataGrid1.DataMember = ""
-        Me.DataGrid1.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGrid1.Location = New System.Drawing.Point(296, 232)
-        Me.DataGrid1.Name = "DataGrid1"
-        Me.DataGrid1.Size = New System.Drawing.Size(344, 184)
-        Me.DataGrid1.TabIndex = 20
-        Me.DataGrid1.Visible = False
+        Me.DGEnvio.DataMember = ""
+        Me.DGEnvio.HeaderForeColor = System.Drawing.SystemColors.ControlText
+        Me.DGEnvio.Location = New System.Drawing.Point(296, 232)
+        Me.DGEnvio.Name = "DGEnvio"
+        Me.DGEnvio.Size = New System.Drawing.Size(344, 184)
+        Me.DGEnvio.TabIndex = 20
+        Me.DGEnvio.Visible = False
         '
         'Btn_RecupVehiculos
         '
@@ -817,14 +817,14 @@ Partial Public Class Btn
         Me.Controls.Add(Me.CmbYearEjercicio)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.GrpOpciones)
-        Me.Controls.Add(Me.DataGrid1)
+        Me.Controls.Add(Me.DGEnvio)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Menu = Me.MainMenu1
         Me.Name = "Btn"
         Me.Text = "Transferencia de Información Sistema de Vehículos"
         Me.GrpOpciones.ResumeLayout(False)
         CType(Me.DGDetalles, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.DataGrid1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DGEnvio, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub

@@ -35,7 +35,7 @@ Partial Public Class Btn
             odsPrincipal.Fill(dts.Tables(0))
 
             odsHijo.Fill(dts.Tables(1))
-            DataGrid1.DataSource = dts
+            DGEnvio.DataSource = dts
         Catch ex As Exception
             MsgBox(ex.ToString)
             Exit Sub
@@ -149,7 +149,7 @@ Partial Public Class Btn
             odsPrincipal.Fill(dts.Tables(0))
 
             odsHijo.Fill(dts.Tables(1))
-            DataGrid1.DataSource = dts
+            DGEnvio.DataSource = dts
         Catch ex As Exception
             MsgBox(ex.ToString)
             Exit Sub
@@ -270,7 +270,7 @@ Partial Public Class Btn
             odsResguardo.Fill(dts.Tables(2))
             odsPersonal.Fill(dts.Tables(3))
             odsTitulares.Fill(dts.Tables(4))
-            DataGrid1.DataSource = dts
+            DGEnvio.DataSource = dts
         Catch ex As Exception
             MsgBox(ex.ToString)
             Exit Sub

@@ -321,13 +321,13 @@ Partial Public Class Btn
         Inicializar()
     End Sub
 
-    Private Sub RbCedulaAltas_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbCedulaAltas.CheckedChanged, RbCedulaBajas.CheckedChanged, RbCedulaTransferencia.CheckedChanged
+    Private Sub RbCedulaAltas_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RbCedulaAltas.CheckedChanged
 
     End Sub
 
 
 
-    Private Sub RbCedulaAltas_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RbCedulaAltas.Click, RbCedulaBajas.Click, RbCedulaTransferencia.Click
+    Private Sub RbCedula_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RbCedulaAltas.Click, RbCedulaBajas.Click, RbCedulaTransferencia.Click
         Cursor.Current = Cursors.WaitCursor
         Inicializar()
         Cursor.Current = Cursors.Default

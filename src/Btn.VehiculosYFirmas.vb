@@ -98,7 +98,7 @@ Partial Public Class Btn
         Return Nothing
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCertificado.Click
+    Private Sub BtnCertificado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCertificado.Click
         'Para poder ver el certificado
         Dim sSQL As String
 
@@ -142,7 +142,7 @@ Partial Public Class Btn
         Return STRFORMULA
     End Function
 
-    Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
+    Private Sub mnuUsuario_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUsuario.Click
         Login.ShowDialog()
     End Sub
 
@@ -154,7 +154,7 @@ Partial Public Class Btn
     End Sub
 
 
-    Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
+    Private Sub mnuResguardos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResguardos.Click
         Dim FormResguardos As New FrmResguardos
         FormResguardos.Show()
     End Sub
@@ -173,15 +173,15 @@ Partial Public Class Btn
         FormMsg.Dispose()
     End Function
 
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+    Private Sub mnuArchivo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuArchivo.Click
 
     End Sub
 
-    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
+    Private Sub mnuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSalir.Click
         End
     End Sub
 
-    Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
+    Private Sub mnuActualizarVehiculos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuActualizarVehiculos.Click
         Dim FrmAct As New FrmActualizacion
         FrmAct.ShowDialog()
     End Sub

@@ -41,8 +41,8 @@ Partial Public Class Btn
     ''' handlers to it.
     ''' </summary>
     Friend WithEvents BtnEnviar As Button
-    Friend WithEvents MenuItem14 As MenuItem
-    Friend WithEvents MenuItem13 As MenuItem
+    Friend WithEvents mnuActualizarVehiculos As MenuItem
+    Friend WithEvents mnuResguardos As MenuItem
     Friend WithEvents OFDAbrirArchivo As System.Windows.Forms.OpenFileDialog
     Friend WithEvents MenuItem12 As MenuItem
     Friend WithEvents BtnCertificado As Button
@@ -64,28 +64,28 @@ Partial Public Class Btn
     Friend WithEvents LvCedulas As ListView
     Friend WithEvents TtipEstados As ToolTip
     Friend WithEvents MainMenu1 As MainMenu
-    Friend WithEvents MenuItem1 As MenuItem
+    Friend WithEvents mnuArchivo As MenuItem
     Friend WithEvents OleDbDeleteCommand1 As OleDbCommand
-    Friend WithEvents MenuItem3 As MenuItem
-    Friend WithEvents MenuItem8 As MenuItem
-    Friend WithEvents MenuItem9 As MenuItem
+    Friend WithEvents mnuAbrir As MenuItem
+    Friend WithEvents mnuRefrescar As MenuItem
+    Friend WithEvents mnuUsuario As MenuItem
     Friend WithEvents MenuItem11 As MenuItem
-    Friend WithEvents MenuItem10 As MenuItem
+    Friend WithEvents mnuOpciones As MenuItem
     Friend WithEvents MenuItem4 As MenuItem
-    Friend WithEvents MenuItem7 As MenuItem
+    Friend WithEvents mnuSalir As MenuItem
     Friend WithEvents OleDbUpdateCommand1 As OleDbCommand
     Friend WithEvents OleDbInsertCommand1 As OleDbCommand
     Friend WithEvents OleDbSelectCommand1 As OleDbCommand
-    Friend WithEvents MenuItem2 As MenuItem
+    Friend WithEvents mnuVer As MenuItem
     Friend WithEvents AdapVehiculos As OleDbDataAdapter
     Friend WithEvents mnuTodas As MenuItem
     Friend WithEvents mnuPorEnviar As MenuItem
     Friend WithEvents mnuEnviadas As MenuItem
     Friend WithEvents mnuProcesadas As MenuItem
     Friend WithEvents mnuRechazadas As MenuItem
-    Friend WithEvents MenuItem5 As MenuItem
-    Friend WithEvents MenuItem6 As MenuItem
-    Friend WithEvents DataGrid1 As DataGrid
+    Friend WithEvents mnuAyuda As MenuItem
+    Friend WithEvents mnuAcercaDe As MenuItem
+    Friend WithEvents DGEnvio As DataGrid
     Friend WithEvents DataGridTextBoxColumn5 As DataGridTextBoxColumn
     Friend WithEvents BtnAcuse As Button
     Friend WithEvents DataGridTableStyle1 As DataGridTableStyle
@@ -248,7 +248,7 @@ Partial Public Class Btn
 
 #Region " Menús "
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub mnuAbrir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbrir.Click
         If OFDAbrirArchivo.ShowDialog() = DialogResult.OK Then
             Path = OFDAbrirArchivo.FileName
             SaveSetting(Application.ProductName, "Configuración", "Path", Path)
@@ -256,23 +256,23 @@ Partial Public Class Btn
         End If
     End Sub
 
-    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
+    Private Sub mnuRefrescar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRefrescar.Click
         Inicializar()
     End Sub
 
-    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
+    Private Sub mnuOpciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpciones.Click
         Dim FrmConf As New FrmConfiguracion
         FrmConf.ShowDialog()
     End Sub
 
-    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+    Private Sub mnuAcercaDe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAcercaDe.Click
         MsgBox(Application.ProductName & vbCrLf & "Versión " & Application.ProductVersion, MsgBoxStyle.Information, "Acerca de...")
     End Sub
 
     ''' <summary>
     ''' Las cinco vistas del menú Ver: queda marcada la elegida y se vuelve a llenar la lista.
     ''' </summary>
-    Private Sub mnuVer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTodas.Click, mnuPorEnviar.Click, mnuEnviadas.Click, mnuProcesadas.Click, mnuRechazadas.Click
+    Private Sub mnuVista_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTodas.Click, mnuPorEnviar.Click, mnuEnviadas.Click, mnuProcesadas.Click, mnuRechazadas.Click
         For Each Opcion As MenuItem In New MenuItem() {mnuTodas, mnuPorEnviar, mnuEnviadas, mnuProcesadas, mnuRechazadas}
             Opcion.Checked = Opcion Is sender
         Next

@@ -20,8 +20,8 @@ Partial Class FrmConfiguracion
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LblDireccion As System.Windows.Forms.Label
+    Friend WithEvents LblPuerto As System.Windows.Forms.Label
     Friend WithEvents ChkProxy As System.Windows.Forms.CheckBox
     Friend WithEvents TxtDireccion As System.Windows.Forms.TextBox
     Friend WithEvents TxtPuerto As System.Windows.Forms.TextBox
@@ -39,9 +39,9 @@ Partial Class FrmConfiguracion
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.TxtPuerto = New System.Windows.Forms.TextBox
-        Me.Label2 = New System.Windows.Forms.Label
+        Me.LblPuerto = New System.Windows.Forms.Label
         Me.TxtDireccion = New System.Windows.Forms.TextBox
-        Me.Label1 = New System.Windows.Forms.Label
+        Me.LblDireccion = New System.Windows.Forms.Label
         Me.ChkProxy = New System.Windows.Forms.CheckBox
         Me.BtnAceptar = New System.Windows.Forms.Button
         Me.BtnCancelar = New System.Windows.Forms.Button
@@ -61,9 +61,9 @@ Partial Class FrmConfiguracion
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.TxtPuerto)
-        Me.GroupBox1.Controls.Add(Me.Label2)
+        Me.GroupBox1.Controls.Add(Me.LblPuerto)
         Me.GroupBox1.Controls.Add(Me.TxtDireccion)
-        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.LblDireccion)
         Me.GroupBox1.Controls.Add(Me.ChkProxy)
         Me.GroupBox1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBox1.Location = New System.Drawing.Point(8, 8)
@@ -82,14 +82,14 @@ Partial Class FrmConfiguracion
         Me.TxtPuerto.TabIndex = 4
         Me.TxtPuerto.Text = ""
         '
-        'Label2
+        'LblPuerto
         '
-        Me.Label2.Enabled = False
-        Me.Label2.Location = New System.Drawing.Point(192, 48)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(56, 16)
-        Me.Label2.TabIndex = 3
-        Me.Label2.Text = "Puerto:"
+        Me.LblPuerto.Enabled = False
+        Me.LblPuerto.Location = New System.Drawing.Point(192, 48)
+        Me.LblPuerto.Name = "LblPuerto"
+        Me.LblPuerto.Size = New System.Drawing.Size(56, 16)
+        Me.LblPuerto.TabIndex = 3
+        Me.LblPuerto.Text = "Puerto:"
         '
         'TxtDireccion
         '
@@ -100,14 +100,14 @@ Partial Class FrmConfiguracion
         Me.TxtDireccion.TabIndex = 2
         Me.TxtDireccion.Text = ""
         '
-        'Label1
+        'LblDireccion
         '
-        Me.Label1.Enabled = False
-        Me.Label1.Location = New System.Drawing.Point(16, 48)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(56, 16)
-        Me.Label1.TabIndex = 1
-        Me.Label1.Text = "Dirección:"
+        Me.LblDireccion.Enabled = False
+        Me.LblDireccion.Location = New System.Drawing.Point(16, 48)
+        Me.LblDireccion.Name = "LblDireccion"
+        Me.LblDireccion.Size = New System.Drawing.Size(56, 16)
+        Me.LblDireccion.TabIndex = 1
+        Me.LblDireccion.Text = "Dirección:"
         '
         'ChkProxy
         '

@@ -26,13 +26,13 @@ Public Class FrmConfiguracion
         If ChkProxy.Checked Then
             TxtDireccion.Enabled = True
             TxtPuerto.Enabled = True
-            Label1.Enabled = True
-            Label2.Enabled = True
+            LblDireccion.Enabled = True
+            LblPuerto.Enabled = True
         Else
             TxtDireccion.Enabled = False
             TxtPuerto.Enabled = False
-            Label1.Enabled = False
-            Label2.Enabled = False
+            LblDireccion.Enabled = False
+            LblPuerto.Enabled = False
         End If
     End Sub
 
