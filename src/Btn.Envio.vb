@@ -13,7 +13,7 @@ Partial Public Class Btn
     ''' verdict back into Tbl_CedulaTransferencia.
     ''' </summary>
     Public Sub ProcesarTransferencias()
-        Dim dts As New DataSet, odsPrincipal As New OleDbDataAdapter, odsHijo As New OleDbDataAdapter
+        Dim dts As New DataSet, odsPrincipal, odsHijo As OleDbDataAdapter
         Dim StrSqlPrincipal, StrSQLHijo, StrCriterios As String
         StrSqlPrincipal = "SELECT Tbl_CedulaTransferencia.Id_Cedula, Tbl_CedulaTransferencia.Cve_Dep, Tbl_CedulaTransferencia.YearGenerado, Tbl_CedulaTransferencia.NoCedula, Tbl_CedulaTransferencia.Fecha_Mov, Tbl_CedulaTransferencia.Status, Tbl_CedulaTransferencia.Observaciones, Tbl_CedulaTransferencia.Fecha_Proceso, Tbl_CedulaTransferencia.Autenticidad, Tbl_CedulaTransferencia.Tipo, Tbl_CedulaTransferencia.CveDepReceptora, Tbl_CedulaTransferencia.NombreResponsable, Tbl_CedulaTransferencia.CargoResponsable, Tbl_CedulaTransferencia.NombreElaboro, Tbl_CedulaTransferencia.CargoElaboro FROM Tbl_CedulaTransferencia where "
 
@@ -23,8 +23,7 @@ Partial Public Class Btn
         StrCriterios = SqlListView()
         StrSqlPrincipal = StrSqlPrincipal + StrCriterios
         StrSQLHijo = StrSQLHijo + StrCriterios
-        Dim CnTransferencia As New OleDbConnection
-        CnTransferencia = AbrirConexion()
+        Dim CnTransferencia As OleDbConnection = AbrirConexion()
         odsPrincipal = New OleDbDataAdapter(StrSqlPrincipal, CnTransferencia)
         odsHijo = New OleDbDataAdapter(StrSQLHijo, CnTransferencia)
 
@@ -52,16 +51,13 @@ Partial Public Class Btn
         Dim Transferencias As New ProxyCedulaTransferencias.CedulaTransferenciasWse
         Dim Procesada As DataSet
 
-        ' LoginF is the shared Login used by the other routines, so a login already made is reused
-        ' and the error paths below clear this same token.
-        Dim LoginF As loginForm = Login
-        If LoginF.Token Is Nothing Then
+        If Login.Token Is Nothing Then
             ' Cancelling stops the send. The XML file above has already been written by then.
-            If LoginF.ShowDialog() = DialogResult.Cancel Then
+            If Login.ShowDialog() = DialogResult.Cancel Then
                 Exit Sub
             End If
         End If
-        SeguridadCliente.ConfigureProxy(Transferencias, LoginF.Token, "T")
+        SeguridadCliente.ConfigureProxy(Transferencias, Login.Token, "T")
         ' Consumo del Web Service
 
         'Fase de Recepcion
@@ -127,7 +123,7 @@ Partial Public Class Btn
     ''' writing back into Tbl_CedulaBaja.
     ''' </summary>
     Public Sub ProcesarBajas()
-        Dim dts As New DataSet, odsPrincipal As New OleDbDataAdapter, odsHijo As New OleDbDataAdapter
+        Dim dts As New DataSet, odsPrincipal, odsHijo As OleDbDataAdapter
         Dim StrSqlPrincipal, StrSQLHijo, StrCriterios As String
         StrSqlPrincipal = "SELECT Tbl_CedulaBaja.Id_Cedula, Tbl_CedulaBaja.Cve_Dep, Tbl_CedulaBaja.YearGenerado," _
             + " Tbl_CedulaBaja.NoCedula, Tbl_CedulaBaja.Fecha_Mov, Tbl_CedulaBaja.Status, Tbl_CedulaBaja.Observaciones, " _
@@ -139,8 +135,7 @@ Partial Public Class Btn
         StrCriterios = SqlListView()
         StrSqlPrincipal = StrSqlPrincipal + StrCriterios
         StrSQLHijo = StrSQLHijo + StrCriterios
-        Dim CnTransferencia As New OleDbConnection
-        CnTransferencia = AbrirConexion()
+        Dim CnTransferencia As OleDbConnection = AbrirConexion()
         odsPrincipal = New OleDbDataAdapter(StrSqlPrincipal, CnTransferencia)
         odsHijo = New OleDbDataAdapter(StrSQLHijo, CnTransferencia)
 
@@ -171,8 +166,7 @@ Partial Public Class Btn
 
         Dim Bajas As New ProxyCedulaBajas.CedulaBajasWse
         Dim Procesada As DataSet
-        ' Proxy setup uses the current token. The value returned is not used in this routine.
-        Dim Opcion As String = SeguridadCliente.ConfigureProxy(Bajas, Login.Token, "B")
+        SeguridadCliente.ConfigureProxy(Bajas, Login.Token, "B")
         'fase de envio
         Try
             Procesada = Bajas.EnvioCedulaBaja(dts)
@@ -231,7 +225,7 @@ Partial Public Class Btn
     ''' </summary>
     Public Sub ProcesarAltas()
         Dim dts As New DataSet
-        Dim odsPrincipal, odsHijo, odsResguardo, odsPersonal, odsTitulares, odsFirmas As New OleDbDataAdapter
+        Dim odsPrincipal, odsHijo, odsResguardo, odsPersonal, odsTitulares, odsFirmas As OleDbDataAdapter
         Dim StrSqlPrincipal, StrFirmas, StrSQLHijo, StrSQLVehiculos, StrSQLPersonal, StrCriterios, StrSQLTitulares As String
         StrSqlPrincipal = "select Id_Cedula,Cve_Dep,YearGenerado,NoCedula,Fecha_Mov, Status,Observaciones,Fecha_Proceso,Autenticidad,Tipo,NombreResponsable,CargoResponsable,NombreElaboro,CargoElaboro   from Tbl_CedulaAlta where "
         StrSQLHijo = "select Id_Cedula,No_Economico,Cve_Marca,Cve_Tipo,Cve_Linea,Cve_Clase,Cve_Capacidad,Cve_Municipio,Modelo,Serie,Color,RF_Vehicular,NoPuertas,NoCilindros,NoMotor,EstadoFisico,Placas,Factura,Importe_Adq,Cve_Proveedor,Fecha_Adq,Fecha_Alta,Fecha_Mov,Pedido,No_Requisicion,Id_Clasificacion,YearEjercicio,Cve_Area,Observaciones,TipMov,Historial from tbl_vehiculos where "
@@ -253,8 +247,7 @@ Partial Public Class Btn
         StrSQLPersonal = StrSQLPersonal + " id_empleado in (select id_empleado from tbl_resguardo WHERE NO_ECONOMICO IN ( SELECT NO_ECONOMICO from tbl_vehiculos where " + StrCriterios + "))"
         StrSQLTitulares = StrSQLTitulares + "cve_dep in (select cve_dep from tbl_resguardo WHERE NO_ECONOMICO IN ( SELECT NO_ECONOMICO" + vbTab + "from tbl_vehiculos where " + StrCriterios + "))"
         StrFirmas = StrFirmas + StrCriterios
-        Dim CnTransferencia As New OleDbConnection
-        CnTransferencia = AbrirConexion()
+        Dim CnTransferencia As OleDbConnection = AbrirConexion()
         odsPrincipal = New OleDbDataAdapter(StrSqlPrincipal, CnTransferencia)
         odsHijo = New OleDbDataAdapter(StrSQLHijo, CnTransferencia)
         odsResguardo = New OleDbDataAdapter(StrSQLVehiculos, CnTransferencia)

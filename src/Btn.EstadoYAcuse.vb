@@ -7,32 +7,29 @@ Partial Public Class Btn
     Public Function ActualizarEstadoTransferencia()
         Dim my_OleDbDA_Cedula As OleDbDataAdapter
         Dim my_OleDbDA_SelectVehiculosEnviados As OleDbDataAdapter
-        Dim my_OleDbDA_SelectVehiculos As OleDbDataAdapter
         Dim my_OleDbCommand_Update As OleDbCommand
-        Dim my_dataSet_Cedulas As New DataSet
         Dim my_dataSet_Vehiculos_Enviados As DataSet
         Dim limite As Integer
         Dim NoCedula As String
         Dim seleccion_De_Sql_ListView As String
         Dim i As Integer
-        Dim Login As loginForm
+        Dim FrmLogin As loginForm
         Dim proxy As ProxyCedulaTransferencias.CedulaTransferenciasWse
         Dim my_DataSet_CedulaTransferencia As DataSet
 
-        my_OleDbDA_SelectVehiculos = New OleDbDataAdapter
         my_OleDbDA_Cedula = New OleDbDataAdapter
         my_OleDbCommand_Update = New OleDbCommand
         seleccion_De_Sql_ListView = SqlListView()
         proxy = New ProxyCedulaTransferencias.CedulaTransferenciasWse
 
-        Login = New loginForm
-        If IsNothing(Login.token) Then
-            If Login.ShowDialog() = DialogResult.Cancel Then
+        FrmLogin = New loginForm
+        If IsNothing(FrmLogin.token) Then
+            If FrmLogin.ShowDialog() = DialogResult.Cancel Then
                 Exit Function
             End If
         End If
 
-        SeguridadCliente.ConfigureProxy(proxy, Login.token, "T")
+        SeguridadCliente.ConfigureProxy(proxy, FrmLogin.token, "T")
 
         Try
             my_DataSet_CedulaTransferencia = proxy.EstadoCedula(seleccion_De_Sql_ListView)
@@ -111,34 +108,28 @@ Partial Public Class Btn
     Public Function ActualizarEstadoBaja()
         Dim my_OleDbDA_Cedula As OleDbDataAdapter
         Dim my_OleDbDA_SelectVehiculosEnviados As OleDbDataAdapter
-        Dim my_OleDbDA_SelectVehiculos As OleDbDataAdapter
         Dim my_OleDbCommand_Update As OleDbCommand
-        Dim my_dataSet_Cedulas As New DataSet
         Dim my_dataSet_Vehiculos_Enviados As DataSet
         Dim limite As Integer
         Dim NoCedula As String
 
         Dim seleccion_De_Sql_ListView As String
-        Dim seleccion_De_Sql_ListViewBaja As String
         Dim i As Integer
-        Dim Login As loginForm
+        Dim FrmLogin As loginForm
         Dim my_DataSet_Actualiza As DataSet
         Dim proxyCedulaBaja As ProxyCedulaBajas.CedulaBajasWse
 
-        my_OleDbDA_SelectVehiculos = New OleDbDataAdapter
-        seleccion_De_Sql_ListViewBaja = "SELECT Tbl_CedulaBaja.Id_Cedula, Tbl_CedulaBaja.Cve_Dep, Tbl_CedulaBaja.YearGenerado, Tbl_CedulaBaja.NoCedula, Tbl_CedulaBaja.Fecha_Mov, Tbl_CedulaBaja.Status, Tbl_CedulaBaja.Observaciones, Tbl_CedulaBaja.Fecha_Proceso, Tbl_CedulaBaja.Autenticidad, Tbl_CedulaBaja.TipoCedula, Tbl_CedulaBaja.NombreResponsable, Tbl_CedulaBaja.CargoResponsable, Tbl_CedulaBaja.NombreElaboro, Tbl_CedulaBaja.CargoElaboro, Tbl_CedulaBaja.IngresoAlmacenes, Tbl_CedulaBaja.Tipo FROM Tbl_CedulaBaja where "
         seleccion_De_Sql_ListView = SqlListView()
-        seleccion_De_Sql_ListViewBaja = seleccion_De_Sql_ListViewBaja + seleccion_De_Sql_ListView
         proxyCedulaBaja = New ProxyCedulaBajas.CedulaBajasWse
-        Login = New loginForm
-        If IsNothing(Login.token) Then
-            If Login.ShowDialog() = DialogResult.Cancel Then
+        FrmLogin = New loginForm
+        If IsNothing(FrmLogin.token) Then
+            If FrmLogin.ShowDialog() = DialogResult.Cancel Then
                 Exit Function
             End If
         End If
 
 
-        SeguridadCliente.ConfigureProxy(proxyCedulaBaja, Login.token, "B")
+        SeguridadCliente.ConfigureProxy(proxyCedulaBaja, FrmLogin.token, "B")
         Try
             my_DataSet_Actualiza = proxyCedulaBaja.EstadoCedula(seleccion_De_Sql_ListView)
         Catch ex As Exception
@@ -225,48 +216,23 @@ Partial Public Class Btn
     'Esta funcion actualiza el estado de las cedulas de Altas pasansdo su estado de Pendientes a Exitoso o Rechazada en el Servidor
     Public Function ActualizarEstadoAlta()
         Dim my_OleDbDA_Cedula As OleDbDataAdapter
-        Dim my_OleDbDA_SelectVehiculosEnviados As New OleDbDataAdapter
-        Dim my_OleDbDA_SelectVehiculos As New OleDbDataAdapter
         Dim my_OleDbCommand_Update As OleDbCommand
-        Dim my_dataSet_Cedulas As New DataSet
-        Dim my_OleDbDA_SelectVehiculosEnviadosAhistorial As New OleDbDataAdapter
-        Dim my_OleDbDA_SelectResguardo As New OleDbDataAdapter
-        Dim my_OleDbDA_SelectPersonal As New OleDbDataAdapter
-
-        'aqui va el codigo que selecciona los que se van a actualizar el estado
-        Dim seleccion_De_Sql_ListView As String
-
-        Dim Login As loginForm
+        Dim FrmLogin As loginForm
         Dim proxyCedulaAlta As ProxyCedulaAltas.CedulaAltasWse
         Dim my_DataSet_CedulaAlta As DataSet
 
-        'Aquì se coloca el codigo para filtrar los elementos a movhvajo
-        seleccion_De_Sql_ListView = "select Id_Cedula,Cve_Dep,YearGenerado,NoCedula,Fecha_Mov, Status,Observaciones,Fecha_Proceso,Autenticidad,Tipo  from Tbl_CedulaAlta where "
-        'aQUI SE HARA LA SELECCION PARA PASAR LOS VEHICULSOS
-        Dim seleccion_De_Sql_Vehiculo As String
-        seleccion_De_Sql_Vehiculo = "select Id_Cedula,No_Economico,Cve_Marca,Cve_Tipo,Cve_Linea,Cve_Clase,Cve_Capacidad,Cve_Municipio,Modelo,Serie,Color,RF_Vehicular,NoPuertas,NoCilindros,NoMotor,EstadoFisico,Placas,Factura,Importe_Adq,Cve_Proveedor,Fecha_Adq,Fecha_Alta,Fecha_Mov,Pedido,No_Requisicion,Id_Clasificacion,YearEjercicio,Cve_Area,Observaciones,TipMov,Historial from tbl_vehiculos where "
-        'Codigo para Enviar los datos de Resguardos
-        Dim seleccion_De_Sql_Resguardo As String
-        seleccion_De_Sql_Resguardo = "select No_Economico, Id_Empleado ,CveDep, Fecha_Resguardo, Km_Recibe,Edo_Motor,Edo_Frenos,Edo_SuspAmort, Edo_SistElect, Edo_Rines, Edo_Acumula, Edo_Llantas ,Edo_Carroceria ,Edo_Manija,Edo_Vestidura, Edo_Vidrios ,Equipado, Herramientas,Observaciones,Status  from Tbl_Resguardo where "
-        'Codigo para Enviar los datos del Personal
-        Dim seleccion_De_Sql_Personal As String
-        seleccion_De_Sql_Personal = "select Id_Empleado,CveDep,Nombre,Apellido_Paterno,Apellido_Materno,Rfc,Cve_Area,Puesto, TieneRes,NumPlaza,FechaAlta,IdCategoria, Titular ,Activo ,Informatico  from cat_personal where "
-        'Codigo para enviar los Datos del Titular
-        Dim seleccion_De_Sql_Titular As String
-        seleccion_De_Sql_Titular = "select Cve_Dep,Id_Titular,Profesion_TitularDep,App_TitularDep,Apm_TitularDep,Nom_TitularDep,Profesion_TitularUaa,App_TitularUaa,apm_TitularUaa,Nom_TitularUaa  from cat_titulares where "
         Dim seleccion_De_Sql_Filtro As String
         seleccion_De_Sql_Filtro = SqlListView()
-        seleccion_De_Sql_ListView = seleccion_De_Sql_ListView + seleccion_De_Sql_Filtro
 
         'Inicializa el Servicio Web de las Altas
         proxyCedulaAlta = New ProxyCedulaAltas.CedulaAltasWse
-        Login = New loginForm
-        If IsNothing(Login.token) Then
-            If Login.ShowDialog() = DialogResult.Cancel Then
+        FrmLogin = New loginForm
+        If IsNothing(FrmLogin.token) Then
+            If FrmLogin.ShowDialog() = DialogResult.Cancel Then
                 Exit Function
             End If
         End If
-        SeguridadCliente.ConfigureProxy(proxyCedulaAlta, Login.token, "A")
+        SeguridadCliente.ConfigureProxy(proxyCedulaAlta, FrmLogin.token, "A")
         Try
             my_DataSet_CedulaAlta = proxyCedulaAlta.EstadoCedula(seleccion_De_Sql_Filtro)
         Catch ex As Exception
@@ -336,26 +302,22 @@ Partial Public Class Btn
     Public Function ProcesarBajasRechazadas()
 
         Dim seleccion_De_Sql_ListView As String
-        Dim my_OleDbDA_Cedula As OleDbDataAdapter
         Dim my_OleDbCommand_Update As OleDbCommand
         Dim proxyCedulaBaja As ProxyCedulaBajas.CedulaBajasWse
-        Dim FrmLogin As loginForm
-        Dim my_DataSet_Actualiza As Object
 
         seleccion_De_Sql_ListView = SqlListView()
         proxyCedulaBaja = New ProxyCedulaBajas.CedulaBajasWse
 
-        FrmLogin = Login
-        If IsNothing(FrmLogin.token) Then
-            If FrmLogin.ShowDialog() = DialogResult.Cancel Then
+        If IsNothing(Login.token) Then
+            If Login.ShowDialog() = DialogResult.Cancel Then
                 Exit Function
             End If
         End If
 
-        SeguridadCliente.ConfigureProxy(proxyCedulaBaja, FrmLogin.token, "B")
+        SeguridadCliente.ConfigureProxy(proxyCedulaBaja, Login.token, "B")
 
         Try
-            my_DataSet_Actualiza = proxyCedulaBaja.EliminarCedula(seleccion_De_Sql_ListView)
+            proxyCedulaBaja.EliminarCedula(seleccion_De_Sql_ListView)
         Catch ex As System.Data.OleDb.OleDbException
             MensajeError("Error:" & ex.Source, ex.Message, ex.ToString())
             Login.token = Nothing
@@ -370,7 +332,6 @@ Partial Public Class Btn
             Exit Function
 
         End Try
-        my_OleDbDA_Cedula = New OleDbDataAdapter
         my_OleDbCommand_Update = New OleDbCommand
         'Define el Destino de la Conexion del Socket (Dsn,File,Etc)
         my_OleDbCommand_Update.Connection = AbrirConexion()
@@ -385,52 +346,23 @@ Partial Public Class Btn
         End Try
     End Function
     Public Function ProcesarAltasRechazadas()
-        Dim my_OleDbDA_Cedula As OleDbDataAdapter
-        Dim my_OleDbDA_SelectVehiculosEnviados As New OleDbDataAdapter
-        Dim my_OleDbDA_SelectVehiculos As New OleDbDataAdapter
         Dim my_OleDbCommand_Update As OleDbCommand
-        Dim my_dataSet_Cedulas As New DataSet
-        Dim my_OleDbDA_SelectVehiculosEnviadosAhistorial As New OleDbDataAdapter
-        Dim my_OleDbDA_SelectResguardo As New OleDbDataAdapter
-        Dim my_OleDbDA_SelectPersonal As New OleDbDataAdapter
-
-        'aqui va el codigo que selecciona los que se van a actualizar el estado
-        Dim seleccion_De_Sql_ListView As String
-
-        Dim FrmLogin As loginForm
         Dim proxyCedulaAlta As ProxyCedulaAltas.CedulaAltasWse
-        Dim my_DataSet_CedulaAlta As Object
 
-        'Aquì se coloca el codigo para filtrar los elementos a movhvajo
-        seleccion_De_Sql_ListView = "select Id_Cedula,Cve_Dep,YearGenerado,NoCedula,Fecha_Mov, Status,Observaciones,Fecha_Proceso,Autenticidad,Tipo  from Tbl_CedulaAlta where "
-        'aQUI SE HARA LA SELECCION PARA PASAR LOS VEHICULSOS
-        Dim seleccion_De_Sql_Vehiculo As String
-        seleccion_De_Sql_Vehiculo = "select Id_Cedula,No_Economico,Cve_Marca,Cve_Tipo,Cve_Linea,Cve_Clase,Cve_Capacidad,Cve_Municipio,Modelo,Serie,Color,RF_Vehicular,NoPuertas,NoCilindros,NoMotor,EstadoFisico,Placas,Factura,Importe_Adq,Cve_Proveedor,Fecha_Adq,Fecha_Alta,Fecha_Mov,Pedido,No_Requisicion,Id_Clasificacion,YearEjercicio,Cve_Area,Observaciones,TipMov,Historial from tbl_vehiculos where "
-        'Codigo para Enviar los datos de Resguardos
-        Dim seleccion_De_Sql_Resguardo As String
-        seleccion_De_Sql_Resguardo = "select No_Economico, Id_Empleado ,CveDep, Fecha_Resguardo, Km_Recibe,Edo_Motor,Edo_Frenos,Edo_SuspAmort, Edo_SistElect, Edo_Rines, Edo_Acumula, Edo_Llantas ,Edo_Carroceria ,Edo_Manija,Edo_Vestidura, Edo_Vidrios ,Equipado, Herramientas,Observaciones,Status  from Tbl_Resguardo where "
-        'Codigo para Enviar los datos del Personal
-        Dim seleccion_De_Sql_Personal As String
-        seleccion_De_Sql_Personal = "select Id_Empleado,CveDep,Nombre,Apellido_Paterno,Apellido_Materno,Rfc,Cve_Area,Puesto, TieneRes,NumPlaza,FechaAlta,IdCategoria, Titular ,Activo ,Informatico  from cat_personal where "
-        'Codigo para enviar los Datos del Titular
-        Dim seleccion_De_Sql_Titular As String
-        seleccion_De_Sql_Titular = "select Cve_Dep,Id_Titular,Profesion_TitularDep,App_TitularDep,Apm_TitularDep,Nom_TitularDep,Profesion_TitularUaa,App_TitularUaa,apm_TitularUaa,Nom_TitularUaa  from cat_titulares where "
         Dim seleccion_De_Sql_Filtro As String
         seleccion_De_Sql_Filtro = SqlListView()
-        seleccion_De_Sql_ListView = seleccion_De_Sql_ListView + seleccion_De_Sql_Filtro
 
         'Inicializa el Servicio Web de las Altas
         proxyCedulaAlta = New ProxyCedulaAltas.CedulaAltasWse
-        FrmLogin = Login
-        If IsNothing(FrmLogin.token) Then
-            If FrmLogin.ShowDialog() = DialogResult.Cancel Then
+        If IsNothing(Login.token) Then
+            If Login.ShowDialog() = DialogResult.Cancel Then
                 Exit Function
             End If
         End If
 
-        SeguridadCliente.ConfigureProxy(proxyCedulaAlta, FrmLogin.token, "A")
+        SeguridadCliente.ConfigureProxy(proxyCedulaAlta, Login.token, "A")
         Try
-            my_DataSet_CedulaAlta = proxyCedulaAlta.EliminarCedula(seleccion_De_Sql_Filtro)
+            proxyCedulaAlta.EliminarCedula(seleccion_De_Sql_Filtro)
         Catch ex As System.Data.OleDb.OleDbException
             MensajeError("Error:" & ex.Source, ex.Message, ex.ToString())
             Login.token = Nothing
@@ -446,7 +378,6 @@ Partial Public Class Btn
 
 
         End Try
-        my_OleDbDA_Cedula = New OleDbDataAdapter
         my_OleDbCommand_Update = New OleDbCommand
 
 

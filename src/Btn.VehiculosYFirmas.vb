@@ -5,18 +5,18 @@ Partial Public Class Btn
 
     Private Sub Btn_RecupVehiculos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RecupVehiculos.Click
         'Localizamos que dependencia sera la que se actualiza
-        Dim cnnConsulta As New System.Data.OleDb.OleDbCommand
+        Dim CmdConsulta As New System.Data.OleDb.OleDbCommand
         Me.Cursor = Cursors.WaitCursor
-        cnnConsulta.Connection = AbrirConexion()
-        cnnConsulta.CommandText = "select * from cat_dependencia"
-        Dim cnnLectorDE As System.Data.OleDb.OleDbDataReader
-        cnnLectorDE = cnnConsulta.ExecuteReader
+        CmdConsulta.Connection = AbrirConexion()
+        CmdConsulta.CommandText = "select * from cat_dependencia"
+        Dim LectorDependencia As System.Data.OleDb.OleDbDataReader
+        LectorDependencia = CmdConsulta.ExecuteReader
         Dim StrDependencia As String
-        If cnnLectorDE.HasRows = True Then
-            cnnLectorDE.Read()
-            StrDependencia = cnnLectorDE.GetString(0)
+        If LectorDependencia.HasRows = True Then
+            LectorDependencia.Read()
+            StrDependencia = LectorDependencia.GetString(0)
         End If
-        cnnConsulta.Connection.Close()
+        CmdConsulta.Connection.Close()
         Me.Cursor = Cursors.Default
         'autentificacion
         Dim LoginR As loginForm

@@ -32,11 +32,8 @@ Module SeguridadCliente
         proxy.RequestSoapContext.Security.Tokens.Add(login)
 
         Dim deriv As New DerivedKeyToken(login)
-        Dim szI As String
         proxy.RequestSoapContext.Security.Tokens.Add(deriv)
-        Dim firma2 As New MessageSignature(deriv)
         proxy.RequestSoapContext.Security.Elements.Add(New MessageSignature(deriv))
-        szI = deriv.Id
         proxy.RequestSoapContext.Security.Elements.Add(New EncryptedData(login))
 
         If ProxyHost <> "" Then
@@ -59,6 +56,6 @@ Module SeguridadCliente
                 proxy.Url = ProxyURLR
         End Select
 
-        Return szI
+        Return deriv.Id
     End Function
 End Module
