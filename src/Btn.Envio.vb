@@ -110,7 +110,7 @@ Partial Public Class Btn
 
         Try
             StatusAdapter.Update(Procesada)
-            MsgBox("Operación de Transferencias Completada.", 64)
+            MsgBox("Operación de Transferencias Completada.", MsgBoxStyle.Information)
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -212,7 +212,7 @@ Partial Public Class Btn
         'mensaje de fin de transferencia
         Try
             StatusAdapter.Update(Procesada)
-            MsgBox("Operación de Transferencia de Bajas Completada.", 64)
+            MsgBox("Operación de Transferencia de Bajas Completada.", MsgBoxStyle.Information)
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -333,7 +333,7 @@ Partial Public Class Btn
 
         Try
             StatusAdapter.Update(procesada)
-            MsgBox("Operación de Transferencia de Altas Completada.", 64)
+            MsgBox("Operación de Transferencia de Altas Completada.", MsgBoxStyle.Information)
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

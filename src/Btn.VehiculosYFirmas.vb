@@ -44,7 +44,7 @@ Partial Public Class Btn
         dsVehiculos.Tables(0).TableName = "tmp_Vehiculos"
         Me.AdapVehiculos.Update(dsVehiculos)
         Ws.ActualizarDepReceptora(StrDependencia)
-        MsgBox("Se recuperaron " & CStr(dsVehiculos.Tables(0).Rows.Count) & " registros.")
+        MsgBox("Se recuperaron " & dsVehiculos.Tables(0).Rows.Count & " registros.")
     End Sub
     Private Sub OledbConnection_InfoMessage(ByVal sender As Object, ByVal e As System.Data.OleDb.OleDbInfoMessageEventArgs)
     End Sub

@@ -51,7 +51,7 @@ Public Class FrmActualizacion
         SeguridadCliente.ConfigureProxy(Altas, LoginF.token, "A")
         Try
             Dim Actualizados As Object = Altas.ActualizarVehiculos(DstVehiculos)
-            MsgBox("Se actualizaron los datos de " & CStr(Actualizados) & " vehículos.", MsgBoxStyle.Information)
+            MsgBox("Se actualizaron los datos de " & Actualizados & " vehículos.", MsgBoxStyle.Information)
         Catch ex As System.Web.Services.Protocols.SoapException
             MensajeError("Error:" & ex.Actor, ex.Message, "Actor:" & ex.Actor & ".-->" & ex.ToString())
         Catch ex As Exception

@@ -93,7 +93,7 @@ Public Class FrmConfiguracion
             ProxyPort = Val(TxtPuerto.Text)
         End If
         SaveSetting(Application.ProductName, "Configuración", "ProxyHost", ProxyHost)
-        SaveSetting(Application.ProductName, "Configuración", "ProxyPort", ProxyPort.ToString)
+        SaveSetting(Application.ProductName, "Configuración", "ProxyPort", ProxyPort)
         SaveSetting(Application.ProductName, "Configuración", "ProxyURLA", TxtWSURLA.Text)
         SaveSetting(Application.ProductName, "Configuración", "ProxyURLB", TxtWSURLB.Text)
         SaveSetting(Application.ProductName, "Configuración", "ProxyURLT", TxtWSURLT.Text)

@@ -43,7 +43,7 @@ Module SeguridadCliente
 
         End If
 
-        proxy.Timeout = -1
+        proxy.Timeout = System.Threading.Timeout.Infinite
 
         Select Case Tipo
             Case "A"
