@@ -159,20 +159,6 @@ Partial Public Class Btn
         FormResguardos.Show()
     End Sub
 
-    Public Function MensajeError(ByVal Titulo As String, ByVal Mensaje As String, ByVal Detalles As String)
-
-        Dim FormMsg As New FrmMsgBox
-        FormMsg.TxtDetalles.Text = Detalles
-        If Mensaje.IndexOf(ControlChars.Lf) > 0 Then
-            FormMsg.lblMessage.Text = Mid(Mensaje, 1, Mensaje.IndexOf(ControlChars.Lf))
-        Else
-            FormMsg.lblMessage.Text = Mensaje
-        End If
-        FormMsg.Text = Titulo
-        FormMsg.ShowDialog()
-        FormMsg.Dispose()
-    End Function
-
     Private Sub mnuArchivo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuArchivo.Click
 
     End Sub
